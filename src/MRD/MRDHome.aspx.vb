@@ -81,7 +81,7 @@ Partial Class MRD_MRDHome
                     SearchPatient()
                 Catch ex As Exception
                     _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-                    Response.Redirect("ErrorForm.aspx?Message=Failed to Load Search Appointment Details.")
+                    Response.Redirect("../ErrorForm.aspx?Message=Failed to Load Search Appointment Details.")
                 Finally
                     dtTimeSlot.Dispose()
                     dtSetup.Dispose()
@@ -209,7 +209,7 @@ Partial Class MRD_MRDHome
                 End If
             End If
             If txtSearchEmail.Value.Trim.Length > 0 Then
-                sCrit &= " UPPER(PTC_EMAIL) like '%" & txtSearchEmail.Value.Trim.Replace("'", "''") & "%' AND "
+                sCrit &= " UPPER(PTC_EMAIL) like '%" & txtSearchEmail.Value.Trim.ToUpper.Replace("'", "''") & "%' AND "
             End If
             If txtSearchNationality.Value.Trim.Length > 0 Then
                 txtSearchNationality.Value = txtSearchNationality.Value.Replace("'", "")

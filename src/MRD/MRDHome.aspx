@@ -1,5 +1,5 @@
 <%@ Page Title="" Language="VB" MasterPageFile="~/MRD/MRDMaster.master" AutoEventWireup="false"
-    Inherits="MRD_MRDHome" CodeFile="MRDHome.aspx.vb" %>
+    Inherits="MRD_MRDHome" CodeBehind="MRDHome.aspx.vb" %>
 
 <%@ Register Src="~/UIComponents/ToolBar.ascx" TagPrefix="uc1" TagName="ToolBar" %>
 <%@ Register Src="~/UIComponents/Alerts.ascx" TagPrefix="uc1" TagName="Alerts" %>

@@ -24,7 +24,7 @@ chmod +x "$tools/vbnc"
 
 stop() {
     pkill -f fastcgi-mono-server4 || true
-    [ -f "$tools/nginx.pid" ] && nginx -c "$tools/nginx.conf" -s stop 2>/dev/null || true
+    pkill -f 'nginx -c .*/\.tools/nginx\.conf' && sleep 1 || true
 }
 stop
 

@@ -123,8 +123,9 @@ Public Class PageTests
     <Fact>
     Public Sub MrdNoColumnFollowsTheSetting()
         Dim site = SearchWith("txtMRDNo", "MRD1005")
-        Assert.Equal(CBool(ConfigurationManager.AppSettings("MrdNoRights")), site.Html.Contains(">MRD No<"))
-        Assert.Equal(CBool(ConfigurationManager.AppSettings("MrdNoRights")), site.Html.Contains(">MRD1005<"))
+        Dim shown = CBool(ConfigurationManager.AppSettings("MrdNoRights"))
+        Assert.Equal(shown, site.Html.Contains(">MRD No<"))
+        Assert.Equal(shown, site.Html.Contains(">MRD1005<"))
     End Sub
 
 End Class

@@ -9,7 +9,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' </summary>
         Public Function GetUserWiseDoctors(ByVal sUserCode As String, ByVal sDoCode As String, ByVal sHoCode As String) As DataTable
             Return GetDataTable("SELECT doc_code, doc_name FROM doctor WHERE user_code = @user AND ho_code = @ho AND (@doc = '' OR doc_code = @doc) ORDER BY doc_name",
-                                New NpgsqlParameter("user", CStr(sUserCode)), New NpgsqlParameter("ho", CStr(sHoCode)), New NpgsqlParameter("doc", CStr(sDoCode)))
+                                New NpgsqlParameter("user", sUserCode), New NpgsqlParameter("ho", sHoCode), New NpgsqlParameter("doc", sDoCode))
         End Function
 
     End Class

@@ -34,7 +34,7 @@ Public Class PageTests
         Assert.DoesNotContain("lblDocName", site.Html)
         Assert.DoesNotContain("divDocSel", site.Html)
         Assert.Contains(">Patient ID<", site.Html)
-        Assert.Empty(site.PatientIds)
+        Assert.Equal({""}, site.PatientIds)
     End Sub
 
     <Fact>
@@ -66,13 +66,14 @@ Public Class PageTests
         Assert.Equal({"0000000005"}, site.PatientIds)
         Assert.Contains("src='../Img/nophoto.png'", site.Html)
         Assert.Equal({"0000000005"}, SearchWith("txtSearchNationality", "INDIAN", "txtSearchFullName", "KUMAR").PatientIds)
+        Assert.Equal({"0000000001", "0000000003", "0000000005"}, SearchWith("txtDoctor", "samuel").PatientIds)
     End Sub
 
     <Fact>
     Public Sub WarnsOfNoCriteriaNoMatchAndBadDate()
         Dim site = SearchWith()
         Assert.Contains("ShowError('Warning','Give atleast one search criteria')", site.Html)
-        Assert.Empty(site.PatientIds)
+        Assert.Equal({""}, site.PatientIds)
 
         site = SearchWith("txtSearchFullName", "NOBODY")
         Assert.Contains("ShowError('Warning','No patient found in given criteria')", site.Html)
@@ -108,7 +109,7 @@ Public Class PageTests
         site.PostBack(Site.Field & "btnClear")
         Assert.Equal("", site.FieldValue("txtSearchFullName"))
         Assert.Equal("", site.FieldValue("txtSearchGender"))
-        Assert.Empty(site.PatientIds)
+        Assert.Equal({""}, site.PatientIds)
         Assert.DoesNotContain("Give atleast one search criteria", site.Html)
     End Sub
 

@@ -12,7 +12,8 @@ CREATE TABLE patient (
     ptc_nationality varchar(20),
     ptc_photo       varchar(100),
     ptc_ipnumber    varchar(20),
-    vsc_slno        varchar(20)
+    vsc_slno        varchar(20),
+    ptc_docode      varchar(10)
 );
 
 CREATE TABLE doctor (
@@ -42,3 +43,8 @@ INSERT INTO doctor VALUES
 ('D001', 'DR. SAMUEL JACOB', 'H1', 'ADMIN'),
 ('D002', 'DR. FATIMA ALI',   'H1', 'ADMIN'),
 ('D003', 'DR. OMAR HASSAN',  'H2', 'ADMIN');
+
+-- each patient's doctor, by whose name the page's doctor field searches
+UPDATE patient SET ptc_docode = 'D001' WHERE pt_no IN ('0000000001', '0000000003', '0000000005');
+UPDATE patient SET ptc_docode = 'D002' WHERE pt_no IN ('0000000002', '0000000008');
+UPDATE patient SET ptc_docode = 'D003' WHERE pt_no = '0000000014';

@@ -219,6 +219,9 @@ Partial Class MRD_MRDHome
                 txtMRDNo.Value = txtMRDNo.Value.Replace("'", "")
                 sCrit &= " PTC_MRDSERNO like '%" & txtMRDNo.Value.Trim & "%' AND "
             End If
+            If txtDoctor.Value.Trim.Length > 0 Then
+                sCrit &= " ptc_docode IN (SELECT doc_code FROM doctor WHERE doc_name like '%' || @doctor || '%') AND "
+            End If
 
             If sCrit.Trim.Length = 0 And txtDoctor.Value = "" Then
                 dt = oBLLPatient.RetrieveAsDt("PT_no='0000000000' AND ", Session("UserCode").ToString.Trim, sDb)
@@ -231,6 +234,7 @@ Partial Class MRD_MRDHome
                 dr("PtGender") = String.Empty
                 dr("PtEmail") = String.Empty
                 dr("PtNationality") = String.Empty
+                dt.Rows.Add(dr)
                 ViewState("CurrentTable") = dt
                 grdPatients.DataSource = dt
                 grdPatients.DataBind()
@@ -249,7 +253,7 @@ Partial Class MRD_MRDHome
                 RunScript("$('#btnOP').click();", True)
                 Exit Sub
             End If
-            dt = oBLLPatient.RetrieveAsDt(sCrit, Session("UserCode").ToString.Trim, sDb)
+            dt = oBLLPatient.RetrieveAsDt(sCrit, Session("UserCode").ToString.Trim, sDb, txtDoctor.Value.Trim.ToUpper)
 
             Dim clmn1 As New DataColumn
             clmn1.ColumnName = "Photo"

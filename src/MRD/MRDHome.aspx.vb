@@ -25,17 +25,11 @@ Partial Class MRD_MRDHome
                     RunScript("$('#DivOPIP').show();$('#imgApp').hide();$('#lblModuleTitle').html('DIALYSIS');", True)
                 End If
 
-                Dim objDoc As New DoctorBLL
                 Dim _doctorbll As New DoctorBLL
-                Dim _appointmentbll As New AppointmentBLL
-                Dim _schedulebll As New ScheduleBLL
 
                 Dim dtTimeSlot As New DataTable
                 Dim dtSetup As New DataTable
-                Dim _specialityBll As New SpecialityBLL
-                Dim oCriteria As New Criteria
                 Dim dtSalutation As New DataTable
-                Dim _Salutationbll As New SalutationBLL
 
                 DirectCast(Master.FindControl("lblDocName"), HtmlGenericControl).Visible = False
                 DirectCast(Master.FindControl("divspacer"), HtmlGenericControl).Visible = False
@@ -119,8 +113,6 @@ Partial Class MRD_MRDHome
         txtSearchNationality.Value = ""
         txtSearchPatientID.Value = ""
         txtMRDNo.Value = ""
-        Dim dt As New DataTable
-        Dim _doctor As New DoctorBLL
         txtDoctor.Value = ""
         grdPatients.DataSource = Nothing
         grdPatients.DataBind()
@@ -164,7 +156,6 @@ Partial Class MRD_MRDHome
         Dim objSettingsBLL As New SettingsBLL
         Dim objHospitalSettingsDto As New HospitalSettingsDto
         Dim dt As New DataTable
-        Dim _genFun As New GenFunction
         Dim dr As DataRow = Nothing
         Dim sDb As String = ""
         Dim mrdsettings As New MRDSettingsDto
@@ -321,8 +312,6 @@ Partial Class MRD_MRDHome
     ''' Grid View Row Data Bound
     ''' </summary>
     Protected Sub grdPatients_RowDataBound(sender As Object, e As GridViewRowEventArgs) Handles grdPatients.RowDataBound
-        Dim _genFun As New GenFunction
-
         If e.Row.RowType = DataControlRowType.DataRow Then
             'hiding doctor column if doctor search
             If txtDoctor.Value <> "" Then

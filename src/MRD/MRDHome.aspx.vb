@@ -29,14 +29,14 @@ Partial Class MRD_MRDHome
 
                 Dim dtTimeSlot As New DataTable
                 Dim dtSetup As New DataTable
-                Dim dtSalutation As New DataTable
+                Dim dtDoctors As New DataTable
 
                 DirectCast(Master.FindControl("lblDocName"), HtmlGenericControl).Visible = False
                 DirectCast(Master.FindControl("divspacer"), HtmlGenericControl).Visible = False
                 DirectCast(Master.FindControl("btnDocSelect"), HtmlImage).Visible = False
                 DirectCast(Master.FindControl("divDocSel"), HtmlGenericControl).Visible = False
 
-                dtSalutation = _doctorbll.GetUserWiseDoctors(Session("UserCode"), "", Session("HoCode"))
+                dtDoctors = _doctorbll.GetUserWiseDoctors(Session("UserCode"), "", Session("HoCode"))
 
                 Try
                     If Not Request("SearchBy") = "" Then

@@ -40,7 +40,7 @@ Partial Class MRD_MRDHome
 
                 Try
                     If Not Request("SearchBy") = "" Then
-                        Dim sCriteria As String = Request("SearchBy").ToString.ToLower.Trim
+                        Dim sCriteria As String = Request("SearchBy").ToLower.Trim
                         If sCriteria = "patient id" Then
                             txtSearchPatientID.Focus()
                             txtSearchPatientID.Value = Request("SearchValue").ToUpper
